@@ -472,7 +472,7 @@ Public Class Form1
             経度2 = CDbl(lbl経度.Text)
             ' Uses the coordinates captured when the fixed point was clicked and the cursor
             ' coordinates computed above, so the readout lines must run before this.
-            lbl距離.Text = CStr(Getdistance(緯度1, 経度1, 緯度2, 経度2)) & " ㎞"
+            lbl距離.Text = CStr(Getdistance(経度1, 緯度1, 経度2, 緯度2)) & " ㎞"
 
 
         ElseIf 固定flg = 2 Then '線を描く
@@ -1052,7 +1052,7 @@ Public Class Form1
         MY緯度 = CDbl(緯度.Text)
         MY経度 = CDbl(経度.Text)
 
-        距離.Text = Getdistance(Max緯度, Max経度, MY緯度, MY経度)
+        距離.Text = Getdistance(Max経度, Max緯度, MY経度, MY緯度)
         距離２.Text = Getdistance2(Max緯度, Max経度, MY緯度, MY経度)
 
     End Sub
