@@ -1016,7 +1016,7 @@ Public Class Form1
         exF = Math.Acos(rCos)
 
         ' 大圏距離（単位:m）
-        d = f / 8 * ((Math.Sin(exF) - exF) * ((Math.Sin(rLon1) + Math.Sin(rLon2)) ^ 2) / (Math.Cos(exF / 2) ^ 2) - (Math.Sin(exF) + exF) * ((Math.Sin(rLon1) - Math.Sin(rLon2)) ^ 2) / (Math.Sin(exF) ^ 2))
+        d = f / 8 * ((Math.Sin(exF) - exF) * ((Math.Sin(rLon1) + Math.Sin(rLon2)) ^ 2) / (Math.Cos(exF / 2) ^ 2) - (Math.Sin(exF) + exF) * ((Math.Sin(rLon1) - Math.Sin(rLon2)) ^ 2) / (Math.Sin(exF / 2) ^ 2))
         Red = r * (exF + d)
         Red = Math.Round(Red)
         Return Red

@@ -24,4 +24,17 @@ Public Class MeasureTests
             Assert.Equal("", form.lbl距離.Text)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub DistanceButtonGivesKilometresAndMetres()
+        Using form As Form1 = Shown()
+            form.TextBox5.Text = "35.6895"
+            form.TextBox6.Text = "139.6917"
+            form.緯度.Text = "34.6937"
+            form.経度.Text = "135.5023"
+            Press(form.Button10)
+            Assert.Equal("397", form.距離.Text)
+            Assert.Equal("397183", form.距離２.Text)
+        End Using
+    End Sub
 End Class
