@@ -935,6 +935,8 @@ Public Class Form1
         場所X = CInt(m013)
         TextBox2.Text = CStr(CInt(m013.ToString()))
         lbl固定X.Text = CInt(m013)
+        lbl緯度固定.Text = 緯度.Text
+        lbl経度固定.Text = 経度.Text
         固定flg = 1
 
         Me.Invalidate() '再描画ルーチンを呼ぶ
