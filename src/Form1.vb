@@ -829,24 +829,24 @@ Public Class Form1
         'Ctrl+Up
         If (keyData And (Keys.Control)) = (Keys.Control) Then
 
-            If (keyData And (Keys.Up)) = (Keys.Up) Then
+            If (keyData And Keys.KeyCode) = Keys.Up Then
                 ' A move is applied only if the crosshair stays between 0 and the client width or
                 ' height. With Ctrl held the step is 5 px, otherwise 1 px.
                 If Y座標 - kankaku_short >= 0 And Y座標 - kankaku_short <= y最大 Then
                     Y座標 = Y座標 - kankaku_short
                 End If
 
-            ElseIf (keyData And Keys.Left) = (Keys.Left) Then
+            ElseIf (keyData And Keys.KeyCode) = Keys.Left Then
                 If X座標 - kankaku_short >= 0 And X座標 - kankaku_short <= x最大 Then
                     X座標 = X座標 - kankaku_short
                 End If
 
-            ElseIf (keyData And Keys.Right) = (Keys.Right) Then
+            ElseIf (keyData And Keys.KeyCode) = Keys.Right Then
                 If X座標 + kankaku_short >= 0 And X座標 + kankaku_short <= x最大 Then
                     X座標 = X座標 + kankaku_short
                 End If
 
-            ElseIf (keyData And Keys.Down) = (Keys.Down) Then
+            ElseIf (keyData And Keys.KeyCode) = Keys.Down Then
                 If Y座標 + kankaku_short >= 0 And Y座標 + kankaku_short <= y最大 Then
                     Y座標 = Y座標 + kankaku_short
                 End If
