@@ -900,9 +900,7 @@ Public Class Form1
         End If
 
         Me.Invalidate()
-        ' The base ProcessDialogKey is never called, so arrow keys do not move focus between
-        ' controls.
-        Return False
+        Return MyBase.ProcessDialogKey(keyData)
 
     End Function
 

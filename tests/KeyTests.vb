@@ -16,4 +16,11 @@ Public Class KeyTests
             Next
         End Using
     End Sub
+
+    <Fact>
+    Public Sub TabKeyShowsItsMessage()
+        Using form As Form1 = Shown()
+            Assert.Equal("Tabキーが押されました。", MessageOf(Sub() Key(form, Keys.Tab)))
+        End Using
+    End Sub
 End Class
