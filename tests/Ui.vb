@@ -42,11 +42,10 @@ Module Ui
         Pump()
     End Sub
 
-    Function Key(form As Form1, keyData As Keys) As Boolean
-        Dim handled As Boolean = Raise(form, "ProcessDialogKey", keyData)
+    Sub Key(form As Form1, keyData As Keys)
+        Raise(form, "ProcessDialogKey", keyData)
         Pump()
-        Return handled
-    End Function
+    End Sub
 
     Function PixelAt(form As Form1, x As Integer, y As Integer) As Color
         Using shot As Bitmap = form.CaptureControl(form)
