@@ -70,7 +70,7 @@ Public Class Form1
         ' below want a longitude of three digits, one separator and seven digits, and a latitude
         ' with two leading digits, e.g. 139.7157774 and 35.6575726.
         buriwakestring = Split(bgetstring, "/")
-        If buriwakestring(0) = "" Or buriwakestring(1) = "" Then
+        If buriwakestring.Length < 2 OrElse (buriwakestring(0) = "" Or buriwakestring(1) = "") Then
             MsgBox("緯度/経度が見つかりませんでした")
             Exit Sub
         End If

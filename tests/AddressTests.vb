@@ -28,6 +28,8 @@ Public Class AddressTests
 
                     form.住所.Text = "どこにもない町"
                     Assert.Equal("緯度/経度が見つかりませんでした", MessageOf(Sub() Press(form.idokeido)))
+                    form.住所.Text = "斜線のない返事"
+                    Assert.Equal("緯度/経度が見つかりませんでした", MessageOf(Sub() Press(form.idokeido)))
                     form.住所.Text = ""
                     Assert.Equal("住所を入力してください", MessageOf(Sub() Press(form.idokeido)))
                 End Using
@@ -44,6 +46,7 @@ Public Class AddressTests
         listener.BeginGetContext(AddressOf Answer, listener)
         Dim reply As String = If(context.Request.Url.AbsolutePath = "/latlon5/address2geo.php" AndAlso
                                  context.Request.QueryString("query") = "東京都千代田区永田町1-7-1", "35.6575726/139.7157774", "/")
+        If context.Request.QueryString("query") = "斜線のない返事" Then reply = "not found"
         Dim body As Byte() = Text.Encoding.GetEncoding(932).GetBytes(reply)
         context.Response.OutputStream.Write(body, 0, body.Length)
         context.Response.Close()
