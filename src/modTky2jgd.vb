@@ -128,7 +128,7 @@ Module modTky2jgd
         Array.Copy(sjis.GetBytes(str), Start - 1, buf2, 0, Length)
         ret = sjis.GetString(buf2)
 
-        Dim lenPt2 As Integer = System.Text.Encoding.GetEncoding("Shift_JIS").GetByteCount(ret) - Start + 1
+        Dim lenPt2 As Integer = System.Text.Encoding.GetEncoding("Shift_JIS").GetByteCount(ret)
 
         If Asc(Right(ret, 1)) = 0 Then
             Return ret.Substring(0, ret.Length - 1)
