@@ -221,12 +221,12 @@ Public Class Form1
 
         ' Outer circle of radius 200 and inner circle of radius 100 around the centre.
         e.Graphics.DrawEllipse( _
-           New System.Drawing.Pen(System.Drawing.Color.Black, 1), _
+           System.Drawing.Pens.Black, _
            CSng(baseX - aRadius), CSng(baseY - aRadius), _
            CSng(aRadius * 2), CSng(aRadius * 2))
 
         e.Graphics.DrawEllipse( _
-           New System.Drawing.Pen(System.Drawing.Color.Black, 1), _
+           System.Drawing.Pens.Black, _
            CSng(baseX - aRadius / 2), CSng(baseY - aRadius / 2), _
            CSng(aRadius / 2 * 2), CSng(aRadius / 2 * 2))
 
@@ -247,7 +247,7 @@ Public Class Form1
             sY2 = (aRadius + 60) * Math.Sin(Radianx)
 
             e.Graphics.DrawLine( _
-                   New System.Drawing.Pen(System.Drawing.Color.Blue, 1), _
+                   System.Drawing.Pens.Blue, _
                    CSng(baseX + sX1), CSng(baseY + sY1), _
                    CSng(baseX + sX2), CSng(baseY + sY2))
 
@@ -266,7 +266,7 @@ Public Class Form1
                 sY2 = (aRadius + 60) * Math.Sin(Radianx)
 
                 e.Graphics.DrawLine( _
-                       New System.Drawing.Pen(System.Drawing.Color.Black, 1), _
+                       System.Drawing.Pens.Black, _
                        CSng(baseX + sX1), CSng(baseY + sY1), _
                        CSng(baseX + sX2), CSng(baseY + sY2))
 
@@ -296,7 +296,7 @@ Public Class Form1
                 sY2 = (aRadius + 60) * Math.Sin(Radianx)
 
                 e.Graphics.DrawLine( _
-                       New System.Drawing.Pen(System.Drawing.Color.Red, 1), _
+                       System.Drawing.Pens.Red, _
                        CSng(baseX + sX1), CSng(baseY + sY1), _
                        CSng(baseX + sX2), CSng(baseY + sY2))
 
@@ -321,7 +321,7 @@ Public Class Form1
                     sY2 = (aRadius + 0) * Math.Sin(Radianx)
 
                     e.Graphics.DrawLine( _
-                           New System.Drawing.Pen(System.Drawing.Color.Black, 1), _
+                           System.Drawing.Pens.Black, _
                            CSng(baseX + sX1), CSng(baseY + sY1), _
                            CSng(baseX + sX2), CSng(baseY + sY2))
                 ElseIf digit Mod 5 = 0 Then
@@ -330,7 +330,7 @@ Public Class Form1
                     sX2 = (aRadius + 0) * Math.Cos(Radianx)
                     sY2 = (aRadius + 0) * Math.Sin(Radianx)
                     e.Graphics.DrawLine( _
-                           New System.Drawing.Pen(System.Drawing.Color.Black, 1), _
+                           System.Drawing.Pens.Black, _
                            CSng(baseX + sX1), CSng(baseY + sY1), _
                            CSng(baseX + sX2), CSng(baseY + sY2))
 
@@ -340,7 +340,7 @@ Public Class Form1
                     sX2 = (aRadius + 0) * Math.Cos(Radianx)
                     sY2 = (aRadius + 0) * Math.Sin(Radianx)
                     e.Graphics.DrawLine( _
-                           New System.Drawing.Pen(System.Drawing.Color.Black, 1), _
+                           System.Drawing.Pens.Black, _
                            CSng(baseX + sX1), CSng(baseY + sY1), _
                            CSng(baseX + sX2), CSng(baseY + sY2))
                 End If
@@ -348,6 +348,7 @@ Public Class Form1
             End If
 
         Next digit
+        aFnt.Dispose()
     End Sub
 
     Private Sub 情報表示(ByVal e As System.Windows.Forms.PaintEventArgs)
