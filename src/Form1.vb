@@ -771,16 +771,19 @@ Public Class Form1
     End Sub
     Public Sub PrintForm(ByVal frm As Form)
         ' memoryImage must be set before Print because the PrintPage handler draws it; it is
-        ' disposed once Print returns.
+        ' disposed once Print returns or fails.
         memoryImage = CaptureControl(frm)
 
         Dim pd As New Printing.PrintDocument
         AddHandler pd.PrintPage, _
           New Printing.PrintPageEventHandler( _
                   AddressOf PrintDocument1_PrintPage)
-        pd.Print()
-
-        memoryImage.Dispose()
+        Try
+            pd.Print()
+        Finally
+            memoryImage.Dispose()
+            pd.Dispose()
+        End Try
     End Sub
 
     Private Sub PrintDocument1_PrintPage( _
