@@ -161,13 +161,13 @@ Module modTky2jgd
     Public Ncoef As Integer 'テーブルの個数
 
     ''' <summary>
-    ''' MC, dB1 and dL1 are parallel arrays with indices 0 to 500000. Hairetsu1 equals that bound,
+    ''' MC, dB1 and dL1 are parallel arrays with indices 0 to Hairetsu1 (500000),
     ''' and Ncoef holds how many entries are filled.
     ''' </summary>
-    Public MC(500000) As Integer
+    Public MC(Hairetsu1) As Integer
 
-    Public dB1(500000) As Single
-    Public dL1(500000) As Single
+    Public dB1(Hairetsu1) As Single
+    Public dL1(Hairetsu1) As Single
 
     Public infilename As String
     Public outfilename As String
