@@ -392,7 +392,7 @@ Public Class Form1
         ' Pixel to latitude: y=60 is 44 degrees, and about 35.72 px make one degree southward.
         ' Example: y=386 gives (386-60)/0.0357222 = 9126, so 44 - 9.126 = 34.874.
         Dim mm As Double = (yy - 60) / 0.0357222
-        Dim m44 As Double = CDbl(mm / 1000)
+        Dim m44 As Double = mm / 1000
         Dim yido As Double = 44 - m44
         lbl緯度.Text = Format(yido, "##.0000000")
 
@@ -402,7 +402,7 @@ Public Class Form1
         ' Pixel to longitude: x=13 is 128 degrees, and 28 px make one degree eastward. Example:
         ' x=358 gives 345/0.028 = 12321, so 128 + 12.321 = 140.321.
         Dim kk As Double = (xx - 13) / 0.028
-        Dim k128 As Double = CDbl(kk / 1000)
+        Dim k128 As Double = kk / 1000
         Dim keido As Double = 128 + k128
         lbl経度.Text = Format(keido, "###.0000000")
 
@@ -883,19 +883,19 @@ Public Class Form1
             座標Y.Text = Y座標
 
             'トラッカーに座標を表示します
-            Dim yy As Double = CDbl(Y座標)
+            Dim yy As Double = Y座標
             ' Same pixel-to-degree mapping as in 情報表示, applied to the keyboard crosshair instead
             ' of the mouse; the two must change together.
             Dim mm As Double = (yy - 60) / 0.0357222
-            Dim m44 As Double = CDbl(mm / 1000)
+            Dim m44 As Double = mm / 1000
             Dim yido As Double = 44 - m44
 
 
             TextBox4.Text = yido
 
-            Dim xx As Double = CDbl(X座標)
+            Dim xx As Double = X座標
             Dim kk As Double = (xx - 13) / 0.028
-            Dim k128 As Double = CDbl(kk / 1000)
+            Dim k128 As Double = kk / 1000
             Dim keido As Double = 128 + k128
 
 
@@ -927,7 +927,7 @@ Public Class Form1
         Dim y As Double = (44 - yido) * 1000
         Dim m060 As Double = 60 + y * 0.0357222
         場所Y = CInt(m060)
-        TextBox1.Text = CStr(CInt(m060.ToString()))
+        TextBox1.Text = CStr(CInt(m060))
         lbl固定Y.Text = CInt(m060)
 
         Dim keido As Double = CDbl(経度.Text)
@@ -935,7 +935,7 @@ Public Class Form1
         Dim x As Double = (keido - 128) * 1000
         Dim m013 As Double = x * 0.028 + 13
         場所X = CInt(m013)
-        TextBox2.Text = CStr(CInt(m013.ToString()))
+        TextBox2.Text = CStr(CInt(m013))
         lbl固定X.Text = CInt(m013)
         lbl緯度固定.Text = 緯度.Text
         lbl経度固定.Text = 経度.Text
