@@ -31,9 +31,6 @@ Public Class Form1
 
     Private Const SRCCOPY As Integer = &HCC0020
 
-    Private 消去1 As Integer = 1
-    Private 消去2 As Integer = 1
-
     Private Sub idokeido_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles idokeido.Click
         Dim client As New System.Net.WebClient
         Dim bgetbyte() As Byte
@@ -65,7 +62,6 @@ Public Class Form1
         bgetstring = Trim(bgetstring)
 
         '（/）分割
-        ReDim buriwakestring(2)
         ' The reply is expected as "latitude/longitude" in Shift-JIS (code page 932). The checks
         ' below want a longitude of three digits, one separator and seven digits, and a latitude
         ' with two leading digits, e.g. 139.7157774 and 35.6575726.
@@ -207,7 +203,6 @@ Public Class Form1
         Dim sY1 As Double
         Dim sX2 As Double
         Dim sY2 As Double
-        Dim degree As Double = 0
         Dim 目盛り As Double = 10
 
         ' The centre follows the cursor until a fixed point is set, then stays on it.
@@ -353,8 +348,6 @@ Public Class Form1
 
     Private Sub 情報表示(ByVal e As System.Windows.Forms.PaintEventArgs)
 
-        Dim penMy As New Pen(Color.Black, 2)
-
         ' ベースの再描画
         MyBase.OnPaint(e)
 
@@ -412,10 +405,7 @@ Public Class Form1
             e.Graphics.DrawLine(New Pen(System.Drawing.Color.Black, 1), CInt(lbl固定X.Text), CInt(lbl固定Y.Text), CInt(lblMX.Text), CInt(lblMY.Text))
 
 
-            Dim x1 As Double, y1 As Double
-            Dim x2 As Double, y2 As Double
             Dim plus As Double
-            Dim kakudo As Double
             Dim setstr As String
             Dim Radian As Double
             Dim sX As Double = 0
@@ -426,11 +416,6 @@ Public Class Form1
             Dim 経度2 As Double
 
             '固定から
-            x1 = CDbl(lbl固定X.Text)
-            y1 = CDbl(lbl固定Y.Text)
-            x2 = CDbl(lblMX.Text)
-            y2 = CDbl(lblMY.Text)
-
             sX = CDbl(lblMX.Text) - CDbl(lbl固定X.Text)
             sY = CDbl(lblMY.Text) - CDbl(lbl固定Y.Text)
             lbl長さX.Text = CStr(sX)
@@ -479,9 +464,6 @@ Public Class Form1
         ElseIf 固定flg = 2 Then '線を描く
             ' In state 2 the fixed-to-end bearing goes to lbl固定角度 and the fixed-to-cursor bearing
             ' to lblM角度. lbl距離 is not updated here and keeps its last value.
-            Dim x1 As Double, y1 As Double
-            Dim x2 As Double, y2 As Double
-            Dim kakudo As Double
             Dim plus As Double
             Dim setstr As String
             Dim Radian As Double
@@ -489,11 +471,6 @@ Public Class Form1
             Dim sY As Double = 0
 
             '固定と終点
-            x1 = CDbl(lbl固定X.Text)
-            y1 = CDbl(lbl固定Y.Text)
-            x2 = CDbl(lbl終点X.Text)
-            y2 = CDbl(lbl終点Y.Text)
-
             sX = CDbl(lbl終点X.Text) - CDbl(lbl固定X.Text)
             sY = CDbl(lbl終点Y.Text) - CDbl(lbl固定Y.Text)
             lbl長さX.Text = CStr(sX)
@@ -525,16 +502,10 @@ Public Class Form1
 
             ''''''''''''''''''''''''''''''''''''''
             'MからＸ軸角度に
-            x1 = CDbl(lbl固定X.Text)
-            y1 = CDbl(lbl固定Y.Text)
-            x2 = CDbl(lblMX.Text)
-            y2 = CDbl(lblMY.Text)
-
             sX = CDbl(lblMX.Text) - CDbl(lbl固定X.Text)
             sY = CDbl(lblMY.Text) - CDbl(lbl固定Y.Text)
 
             Radian = System.Math.Atan(sX / sY)
-            plus = ToDegree(Radian) + 90
 
 
             '南北
