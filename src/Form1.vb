@@ -144,15 +144,8 @@ Public Class Form1
         Dim u度 As Integer = 44
         Dim u分 As Integer = 128
 
-        Dim Splitstring() As String
-        ' ClientSize.ToString gives text like "{Width=607, Height=700}". The replacements leave
-        ' "607" and " 700", and CInt accepts the leading space.
-        Splitstring = Split(aSize.ToString, ",")
-        Splitstring(0) = Replace(Splitstring(0), "{Width=", "")
-        Splitstring(1) = Replace(Splitstring(1), "Height=", "")
-        Splitstring(1) = Replace(Splitstring(1), "}", "")
-        Dim x最大 As Integer = CInt(Splitstring(0))
-        Dim y最大 As Integer = CInt(Splitstring(1))
+        Dim x最大 As Integer = aSize.Width
+        Dim y最大 As Integer = aSize.Height
 
         Dim fnt_cnt As New System.Drawing.Font("MS UI Gothic", 10)
         'Y軸中心線
@@ -789,13 +782,8 @@ Public Class Form1
 
     Protected Overrides Function ProcessDialogKey(ByVal keyData As Keys) As Boolean
 
-        Dim Splitstring() As String
-        Splitstring = Split(Me.ClientSize.ToString, ",")
-        Splitstring(0) = Replace(Splitstring(0), "{Width=", "")
-        Splitstring(1) = Replace(Splitstring(1), "Height=", "")
-        Splitstring(1) = Replace(Splitstring(1), "}", "")
-        Dim x最大 As Integer = CInt(Splitstring(0))
-        Dim y最大 As Integer = CInt(Splitstring(1))
+        Dim x最大 As Integer = Me.ClientSize.Width
+        Dim y最大 As Integer = Me.ClientSize.Height
 
         'Control keys
         Dim kankaku_Chou As Integer = 1
