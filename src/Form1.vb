@@ -141,8 +141,8 @@ Public Class Form1
 
     Private Sub 座標(ByVal e As System.Windows.Forms.PaintEventArgs)
         Dim aSize As System.Drawing.Size = Me.ClientSize
-        Dim u度 As Integer = 44
-        Dim u分 As Integer = 128
+        Dim u緯度 As Integer = 44
+        Dim u経度 As Integer = 128
 
         Dim x最大 As Integer = aSize.Width
         Dim y最大 As Integer = aSize.Height
@@ -171,8 +171,8 @@ Public Class Form1
                    New System.Drawing.Pen(System.Drawing.Color.LightGray, 1), 0, _
                                           線y, x最大 - 30, 線y)
 
-            e.Graphics.DrawString(u度, fnt_cnt, System.Drawing.Brushes.Black, x最大 - 30, 線y - 7)
-            u度 = u度 - 2
+            e.Graphics.DrawString(u緯度, fnt_cnt, System.Drawing.Brushes.Black, x最大 - 30, 線y - 7)
+            u緯度 = u緯度 - 2
         Next 線y
 
         '経度
@@ -182,8 +182,8 @@ Public Class Form1
             e.Graphics.DrawLine( _
                    New System.Drawing.Pen(System.Drawing.Color.LightGray, 1), 線x, 20, 線x, y最大)
 
-            e.Graphics.DrawString(u分, fnt_cnt, System.Drawing.Brushes.Black, 線x - 8, 5)
-            u分 = u分 + 2
+            e.Graphics.DrawString(u経度, fnt_cnt, System.Drawing.Brushes.Black, 線x - 8, 5)
+            u経度 = u経度 + 2
         Next 線x
     End Sub
 
