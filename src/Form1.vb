@@ -46,8 +46,8 @@ Public Class Form1
         Dim buf As String
 
         Dim C As Double
-        Dim B As Int16
-        Dim S As Int16
+        Dim D As Int16
+        Dim AM As Int16
 
         If 住所.Text = "" Then
             MsgBox("住所を入力してください")
@@ -110,12 +110,12 @@ Public Class Form1
         '緯度
 
         C = CDbl(緯度.Text)
-        deg2dms(C, B, S, baseSecond, adumm)
-        dms緯度.Text = CStr(B) & CStr(S) & baseSecond
+        deg2dms(C, D, AM, baseSecond, adumm)
+        dms緯度.Text = CStr(D) & CStr(AM) & baseSecond
         '経度
         C = CDbl(経度.Text)
-        deg2dms(C, B, S, baseSecond, adumm)
-        dms経度.Text = CStr(B) & CStr(S) & baseSecond
+        deg2dms(C, D, AM, baseSecond, adumm)
+        dms経度.Text = CStr(D) & CStr(AM) & baseSecond
 
     End Sub
 
