@@ -786,32 +786,32 @@ Public Class Form1
         Dim y最大 As Integer = Me.ClientSize.Height
 
         'Control keys
-        Dim kankaku_Chou As Integer = 1
-        Dim kankaku_short As Integer = 5
+        Dim kankaku_arrow As Integer = 1
+        Dim kankaku_ctrl As Integer = 5
 
-        'Ctrl+Up
+        'Ctrl+arrow keys
         If (keyData And (Keys.Control)) = (Keys.Control) Then
 
             If (keyData And Keys.KeyCode) = Keys.Up Then
                 ' A move is applied only if the crosshair stays between 0 and the client width or
                 ' height. With Ctrl held the step is 5 px, otherwise 1 px.
-                If Y座標 - kankaku_short >= 0 And Y座標 - kankaku_short <= y最大 Then
-                    Y座標 = Y座標 - kankaku_short
+                If Y座標 - kankaku_ctrl >= 0 And Y座標 - kankaku_ctrl <= y最大 Then
+                    Y座標 = Y座標 - kankaku_ctrl
                 End If
 
             ElseIf (keyData And Keys.KeyCode) = Keys.Left Then
-                If X座標 - kankaku_short >= 0 And X座標 - kankaku_short <= x最大 Then
-                    X座標 = X座標 - kankaku_short
+                If X座標 - kankaku_ctrl >= 0 And X座標 - kankaku_ctrl <= x最大 Then
+                    X座標 = X座標 - kankaku_ctrl
                 End If
 
             ElseIf (keyData And Keys.KeyCode) = Keys.Right Then
-                If X座標 + kankaku_short >= 0 And X座標 + kankaku_short <= x最大 Then
-                    X座標 = X座標 + kankaku_short
+                If X座標 + kankaku_ctrl >= 0 And X座標 + kankaku_ctrl <= x最大 Then
+                    X座標 = X座標 + kankaku_ctrl
                 End If
 
             ElseIf (keyData And Keys.KeyCode) = Keys.Down Then
-                If Y座標 + kankaku_short >= 0 And Y座標 + kankaku_short <= y最大 Then
-                    Y座標 = Y座標 + kankaku_short
+                If Y座標 + kankaku_ctrl >= 0 And Y座標 + kankaku_ctrl <= y最大 Then
+                    Y座標 = Y座標 + kankaku_ctrl
                 End If
 
             End If
@@ -819,20 +819,20 @@ Public Class Form1
         Else
             Select Case keyData And Not Keys.Modifiers
                 Case Keys.Up
-                    If Y座標 - kankaku_Chou >= 0 And Y座標 - kankaku_Chou <= y最大 Then
-                        Y座標 = Y座標 - kankaku_Chou
+                    If Y座標 - kankaku_arrow >= 0 And Y座標 - kankaku_arrow <= y最大 Then
+                        Y座標 = Y座標 - kankaku_arrow
                     End If
                 Case Keys.Left
-                    If X座標 - kankaku_Chou >= 0 And X座標 - kankaku_Chou <= x最大 Then
-                        X座標 = X座標 - kankaku_Chou
+                    If X座標 - kankaku_arrow >= 0 And X座標 - kankaku_arrow <= x最大 Then
+                        X座標 = X座標 - kankaku_arrow
                     End If
                 Case Keys.Right
-                    If X座標 + kankaku_Chou >= 0 And X座標 + kankaku_Chou <= x最大 Then
-                        X座標 = X座標 + kankaku_Chou
+                    If X座標 + kankaku_arrow >= 0 And X座標 + kankaku_arrow <= x最大 Then
+                        X座標 = X座標 + kankaku_arrow
                     End If
                 Case Keys.Down
-                    If Y座標 + kankaku_Chou >= 0 And Y座標 + kankaku_Chou <= y最大 Then
-                        Y座標 = Y座標 + kankaku_Chou
+                    If Y座標 + kankaku_arrow >= 0 And Y座標 + kankaku_arrow <= y最大 Then
+                        Y座標 = Y座標 + kankaku_arrow
                     End If
             End Select
         End If
