@@ -907,39 +907,39 @@ Public Class Form1
          ByVal longitudeFrom As Double, ByVal latitudeFrom As Double, _
          ByVal longitudeTo As Double, ByVal latitudeTo As Double _
      ) As Double
-        Dim decimalLonFrom As Double
-        Dim decimalLatFrom As Double
-        Dim decimalLonTo As Double
-        Dim decimalLatTo As Double
+        Dim radianLonFrom As Double
+        Dim radianLatFrom As Double
+        Dim radianLonTo As Double
+        Dim radianLatTo As Double
 
-        decimalLonFrom = longitudeFrom * Math.PI / 180
-        decimalLatFrom = latitudeFrom * Math.PI / 180
-        decimalLonTo = longitudeTo * Math.PI / 180
-        decimalLatTo = latitudeTo * Math.PI / 180
+        radianLonFrom = longitudeFrom * Math.PI / 180
+        radianLatFrom = latitudeFrom * Math.PI / 180
+        radianLonTo = longitudeTo * Math.PI / 180
+        radianLatTo = latitudeTo * Math.PI / 180
 
         Dim a As Double
         Dim distance As Double
-        Dim myPi As Double
+        Dim centralAngle As Double
         Dim ERAD As Double
 
-        a = Math.Sin(decimalLatFrom) * Math.Sin(decimalLatTo) + _
-            Math.Cos(decimalLatFrom) * Math.Cos(decimalLatTo) * _
-            Math.Cos(decimalLonTo - decimalLonFrom)
+        a = Math.Sin(radianLatFrom) * Math.Sin(radianLatTo) + _
+            Math.Cos(radianLatFrom) * Math.Cos(radianLatTo) * _
+            Math.Cos(radianLonTo - radianLonFrom)
 
         ERAD = 6378140 ' 赤道半径
         ' Arc cosine of a, written as Atan(-a/Sqrt(1-a*a)) + pi/2, in the spherical law of
         ' cosines. For identical points a=1, the division gives -Infinity, Atan gives -pi/2, and
         ' the distance comes out 0.
-        myPi = Math.Atan(-a / Math.Sqrt(-a * a + 1)) + Math.PI / 2
+        centralAngle = Math.Atan(-a / Math.Sqrt(-a * a + 1)) + Math.PI / 2
         ' Central angle times the equatorial radius in metres, divided by 1000 for kilometres and
         ' rounded to whole km. Example: one degree of arc is about 6378.14*0.01745 = 111 km.
-        distance = ERAD * myPi / 1000
+        distance = ERAD * centralAngle / 1000
         distance = Math.Round(distance)
         Return distance
     End Function
     Public Overloads Function Getdistance2( _
-     ByVal longitudeFrom As Double, ByVal latitudeFrom As Double, _
-     ByVal longitudeTo As Double, ByVal latitudeTo As Double) As Double
+     ByVal latitudeFrom As Double, ByVal longitudeFrom As Double, _
+     ByVal latitudeTo As Double, ByVal longitudeTo As Double) As Double
 
         Dim r As Double
         Dim rr As Double
@@ -948,15 +948,15 @@ Public Class Form1
         Dim f As Double
         Dim Red As Double
 
-        Dim Radianlon1 As Double
-        Dim Radianlon2 As Double
         Dim Radianlat1 As Double
         Dim Radianlat2 As Double
+        Dim Radianlon1 As Double
+        Dim Radianlon2 As Double
 
-        Radianlon1 = longitudeFrom * Math.PI / 180
         Radianlat1 = latitudeFrom * Math.PI / 180
-        Radianlon2 = longitudeTo * Math.PI / 180
+        Radianlon1 = longitudeFrom * Math.PI / 180
         Radianlat2 = latitudeTo * Math.PI / 180
+        Radianlon2 = longitudeTo * Math.PI / 180
 
         ' 赤道半径
         r = 6378140
@@ -965,21 +965,20 @@ Public Class Form1
         ' 扁平率
         f = (r - rr) / r
 
-        Dim rLon1 As Double
-        Dim rLon2 As Double
+        Dim rLat1 As Double
+        Dim rLat2 As Double
         Dim rCos As Double
 
 
-        ' The first and third arguments are reduced to parametric latitudes here, and Button10
-        ' passes latitudes in those places. The second and fourth enter only as a difference.
-        rLon1 = Math.Atan(rr / r * Math.Tan(Radianlon1))
-        rLon2 = Math.Atan(rr / r * Math.Tan(Radianlon2))
+        ' Parametric latitudes; the longitudes enter only as a difference.
+        rLat1 = Math.Atan(rr / r * Math.Tan(Radianlat1))
+        rLat2 = Math.Atan(rr / r * Math.Tan(Radianlat2))
 
-        rCos = Math.Sin(rLon1) * Math.Sin(rLon2) + Math.Cos(rLon1) * Math.Cos(rLon2) * Math.Cos(Radianlat1 - Radianlat2)
+        rCos = Math.Sin(rLat1) * Math.Sin(rLat2) + Math.Cos(rLat1) * Math.Cos(rLat2) * Math.Cos(Radianlon1 - Radianlon2)
         exF = Math.Acos(rCos)
 
         ' 大圏距離（単位:m）
-        d = f / 8 * ((Math.Sin(exF) - exF) * ((Math.Sin(rLon1) + Math.Sin(rLon2)) ^ 2) / (Math.Cos(exF / 2) ^ 2) - (Math.Sin(exF) + exF) * ((Math.Sin(rLon1) - Math.Sin(rLon2)) ^ 2) / (Math.Sin(exF / 2) ^ 2))
+        d = f / 8 * ((Math.Sin(exF) - exF) * ((Math.Sin(rLat1) + Math.Sin(rLat2)) ^ 2) / (Math.Cos(exF / 2) ^ 2) - (Math.Sin(exF) + exF) * ((Math.Sin(rLat1) - Math.Sin(rLat2)) ^ 2) / (Math.Sin(exF / 2) ^ 2))
         Red = r * (exF + d)
         Red = Math.Round(Red)
         Return Red
