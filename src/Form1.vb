@@ -167,10 +167,6 @@ Public Class Form1
                     New System.Drawing.Pen(System.Drawing.Color.LightGray, 1), 0, _
                                            線y, x最大 - 30, 線y)
 
-            e.Graphics.DrawLine( _
-                   New System.Drawing.Pen(System.Drawing.Color.LightGray, 1), 0, _
-                                          線y, x最大 - 30, 線y)
-
             e.Graphics.DrawString(u緯度, fnt_cnt, System.Drawing.Brushes.Black, x最大 - 30, 線y - 7)
             u緯度 = u緯度 - 2
         Next 線y
